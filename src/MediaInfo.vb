@@ -1,0 +1,22 @@
+Public NotInheritable Class MediaInfo
+    Private _collection1 As Collection
+    Private _collection2 As Collection
+    Private _collection3 As Collection
+    Private _collection4 As Collection
+    Private _collection5 As Collection
+    Private _collection6 As Collection
+    Private _collection7 As Collection
+    Private _collection8 As Collection
+    Private _text1 As String
+    Private _text2 As String
+    Private _text3 As String
+    Private _text4 As String
+    Private _flag As Boolean
+    Public _duration As Long
+    Public _timescale As Long
+    Public _fileSize As Long
+    Public _author As String
+    Public _description As String
+    Public _copyright As String
+    Public _userData As Collection
+End Class
