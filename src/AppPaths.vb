@@ -1,5 +1,12 @@
 Module AppPaths
     Public ApplicationArgs() As String
 
-    Private INIFILE As String = Application.StartupPath & "\conv3gp.ini"
+    Friend INIFILE As String = Application.StartupPath & "\conv3gp.ini"
+
+    ''' <summary>
+    ''' Loads the language file formats\name.ini: ApplicationArgs(i) is its line i + 1.
+    ''' </summary>
+    Public Sub SetLanguage(name As String)
+        ApplicationArgs = IO.File.ReadAllLines(Application.StartupPath & "\formats\" & name & ".ini")
+    End Sub
 End Module

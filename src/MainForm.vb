@@ -82,7 +82,7 @@ Public Class MainForm
                                 ' name the flag image in the images folder. If there is no dot,
                                 ' the image from the previous entry is reused.
                                 Dim nameLanguage As String = Mid(AppPaths.ApplicationArgs(4), keyLanguage - 2, 2)
-                                image = New Bitmap(Application.StartupPath & "\images\" & nameLanguage & ".png", True)
+                                image = New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(Application.StartupPath & "\images\" & nameLanguage & ".png")))
                                 Exit For
                             End If
                         Next keyLanguage
@@ -179,7 +179,7 @@ Public Class MainForm
             If languageName <> String.Empty Then
                 Exit Do
             End If
-            InstanceProvider.Forms.LanguageForm.ShowDialog()
+            My.Forms.LanguageForm.ShowDialog()
         Loop
         AppPaths.SetLanguage(languageName)
         Changeformat()
@@ -259,10 +259,10 @@ Public Class MainForm
     Private Function getFilePath(pathfile As String) As String
 
         Dim stockString As New String("")
-        ' The path up to and including the last backslash is kept: "C:\v\clip.avi" gives "C:\v\".
-        ' A path without a backslash gives an empty string.
+        ' The path up to and including the last backslash or slash is kept: "C:\v\clip.avi" gives
+        ' "C:\v\". A path without either gives an empty string.
         For count = pathfile.Length To 1 Step -1
-            If Mid(pathfile, count, 1) = "\" Then
+            If Mid(pathfile, count, 1) Like "[\/]" Then
                 stockString = Mid(pathfile, 1, count)
                 Exit For
             End If
@@ -272,9 +272,9 @@ Public Class MainForm
     Private Function getFileFromPath(pathfile As String) As String
         Dim stockString As New String("")
         For count = pathfile.Length To 1 Step -1
-            If Mid(pathfile, count, 1) = "\" Then
-                ' The part after the last backslash is returned: "C:\v\clip.avi" gives "clip.avi".
-                ' A path without a backslash gives an empty string.
+            If Mid(pathfile, count, 1) Like "[\/]" Then
+                ' The part after the last backslash or slash is returned: "C:\v\clip.avi" gives
+                ' "clip.avi". A path without either gives an empty string.
                 stockString = Mid(pathfile, count + 1, pathfile.Length - count)
                 Exit For
             End If
@@ -444,7 +444,7 @@ stack:
     'Exit MenuItem
     '=================
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles QuitToolStripMenuItem.Click
-        Application.Exit()
+        Me.Close()
     End Sub
     '=================
     'Translation MenuItem
@@ -456,11 +456,11 @@ stack:
     ' About
     '======================================================
     Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
-        InstanceProvider.Forms.AboutForm.ShowDialog()
+        My.Forms.AboutForm.ShowDialog()
     End Sub
 
     Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs) Handles ToolStripButton4.Click
-        InstanceProvider.Forms.AboutForm.ShowDialog()
+        My.Forms.AboutForm.ShowDialog()
     End Sub
 
     Private Sub ConvertVideoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConvertVideoToolStripMenuItem.Click
@@ -700,7 +700,7 @@ stack:
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        InstanceProvider.Forms.PreferenceForm.ShowDialog()
+        My.Forms.PreferenceForm.ShowDialog()
         ' The options text is refreshed because the preferences dialog may have changed the
         ' settings for the selected format.
         TextBox2.Text = FormatHelper.GetOptionsFromSelect(comboFormat.Text)

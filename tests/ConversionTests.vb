@@ -1,0 +1,98 @@
+Imports Free3GPConverter
+
+''' <summary>Convert, Abort, the output format, its preferences and the preview box.</summary>
+Public Class ConversionTests
+    Inherits ProgramTest
+
+    Private ReadOnly output As String = Path.Combine(Media.Folder(), Guid.NewGuid().ToString("N"))
+
+    Private Function StartWith(ParamArray files() As String) As MainForm
+        Directory.CreateDirectory(output)
+        Dim form As MainForm = Start()
+        form.TextBox1.Text = output
+        For Each file As String In files
+            Run(form, "ajouterFichier", Media.Item(file))
+        Next
+        Return form
+    End Function
+
+    Private Shared Sub Convert(form As MainForm)
+        form.ToolStripButton2.PerformClick()
+        Assert.False(form.ListView1.Enabled)
+        WaitUntil(Function() form.ToolStripButton2.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ConvertsEachCheckedFileInTurnWithoutOverwriting()
+        Dim form As MainForm = StartWith("clip.avi", "short.avi", "clip.3gp")
+        form.ListView1.Items(2).Checked = False
+        File.WriteAllText(Path.Combine(output, "clip.3gp"), "kept")
+
+        Convert(form)
+
+        Assert.Equal("kept", File.ReadAllText(Path.Combine(output, "clip.3gp")))
+        Assert.Equal("8.0", Media.Probe(Path.Combine(output, "clip (1).3gp"), "format=duration").Substring(0, 3))
+        Assert.Equal("h263,176,144", Media.Probe(Path.Combine(output, "short.3gp"), "stream=codec_name,width,height"))
+        Assert.Equal(3, Directory.GetFiles(output).Length)
+        Assert.Equal(100, CType(Field(form, "ProgressBar"), ProgressBar())(1).Value)
+        Assert.False(form.ListView1.Items.Cast(Of ListViewItem)().Any(Function(item) item.Checked))
+        Assert.False(form.ToolStripButton3.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub OtherFormatMakesMp4FilesBesideTheSource()
+        Dim form As MainForm = StartWith("short.avi")
+        form.comboFormat.SelectedIndex = 1
+        Assert.Contains("MPEG4", form.TextBox2.Text)
+        form.checkFilePath.Checked = True
+
+        Convert(form)
+
+        Dim converted As String = Media.Item("short.mp4")
+        Assert.Equal("mpeg4", Media.Probe(converted, "stream=codec_name"))
+        File.Delete(converted)
+    End Sub
+
+    <Fact>
+    Public Sub AbortStopsTheConversionAndUnlocksTheWindow()
+        Dim form As MainForm = StartWith("long.avi", "short.avi")
+        form.ToolStripButton2.PerformClick()
+        form.ToolStripButton3.PerformClick()
+        WaitUntil(Function() form.ToolStripButton2.Enabled)
+
+        Assert.True(form.ListView1.Enabled)
+        Assert.Empty(Directory.GetFiles(output))
+        Assert.True(form.ListView1.Items(1).Checked)
+    End Sub
+
+    <Fact>
+    Public Sub PreferencesChangeTheSelectedFormatOnlyOnOK()
+        Dim form As MainForm = StartWith("short.avi")
+        Answer(Sub(dialog)
+                   CType(dialog, PreferenceForm).comboSize.Text = "128x96"
+                   Click(dialog, "Cancel")
+               End Sub)
+        form.Button2.PerformClick()
+        Assert.Contains("176x144", form.TextBox2.Text)
+
+        Answer(Sub(dialog)
+                   CType(dialog, PreferenceForm).comboSize.Text = "352x288"
+                   Click(dialog, "OK")
+               End Sub)
+        form.Button2.PerformClick()
+        Assert.Contains("352x288", form.TextBox2.Text)
+
+        Convert(form)
+        Assert.Equal("352,288", Media.Probe(Path.Combine(output, "short.3gp"), "stream=width,height"))
+        FormatHelper.Formats("Automatic rendering").VideoSize = "176x144"
+    End Sub
+
+    <Fact>
+    Public Sub PreviewBoxTurnsTheCodersPreviewOnAndOff()
+        Dim form As MainForm = Start()
+        form.CheckBox2.Checked = False
+        Assert.False(CBool(Field(form.VideoCoderX, "preview")))
+        form.CheckBox2.Checked = True
+        Assert.True(CBool(Field(form.VideoCoderX, "preview")))
+    End Sub
+End Class
