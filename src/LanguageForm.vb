@@ -11,7 +11,7 @@ Public Class LanguageForm
         Next
     End Sub
 
-    Private Sub ButtonOK_Click(sender As Object, e As EventArgs) Handles ButtonOK.Click, ListLanguages.DoubleClick
+    Private Sub ButtonOK_Click(sender As Object, e As EventArgs) Handles ButtonOK.Click
         If ListLanguages.SelectedIndex >= 0 Then
             NativeMethods.WriteSetting("defaultvideoconvert", "fortmat", ListLanguages.Text)
             Me.Close()

@@ -27,8 +27,13 @@ Public Class ConversionTests
         Dim form As MainForm = StartWith("clip.avi", "short.avi", "clip.3gp")
         form.ListView1.Items(2).Checked = False
         File.WriteAllText(Path.Combine(output, "clip.3gp"), "kept")
+        Dim figures As String = Nothing
+        AddHandler form.Label4.TextChanged, Sub() If form.Label4.Text <> String.Empty Then figures = form.Label5.Text & "|" & form.Label4.Text
 
         Convert(form)
+
+        Assert.Contains(", fps: ", figures)
+        Assert.EndsWith("00:00:03", figures)
 
         Assert.Equal("kept", File.ReadAllText(Path.Combine(output, "clip.3gp")))
         Assert.Equal("8.0", Media.Probe(Path.Combine(output, "clip (1).3gp"), "format=duration").Substring(0, 3))
