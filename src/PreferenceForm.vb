@@ -10,16 +10,18 @@ Public Class PreferenceForm
     ' The dialog is shown again and again: it shows the format's settings each time.
     Private Sub PreferenceForm_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
         If Me.Visible Then
+            Dim format As FormatHelper.ConversionFormat = selectedFormat()
             Me.Text = My.Forms.MainForm.comboFormat.Text
-            comboSize.Text = selectedFormat().VideoSize
-            numericVideoBitrate.Value = selectedFormat().VideoBitrate
-            numericAudioBitrate.Value = selectedFormat().AudioBitrate
+            comboSize.Text = format.VideoSize
+            numericVideoBitrate.Value = format.VideoBitrate
+            numericAudioBitrate.Value = format.AudioBitrate
         End If
     End Sub
 
     Private Sub ButtonOK_Click(sender As Object, e As EventArgs) Handles ButtonOK.Click
-        selectedFormat().VideoSize = comboSize.Text
-        selectedFormat().VideoBitrate = CInt(numericVideoBitrate.Value)
-        selectedFormat().AudioBitrate = CInt(numericAudioBitrate.Value)
+        Dim format As FormatHelper.ConversionFormat = selectedFormat()
+        format.VideoSize = comboSize.Text
+        format.VideoBitrate = CInt(numericVideoBitrate.Value)
+        format.AudioBitrate = CInt(numericAudioBitrate.Value)
     End Sub
 End Class

@@ -10,9 +10,7 @@ Public Class ConversionTests
         Directory.CreateDirectory(output)
         Dim form As MainForm = Start()
         form.TextBox1.Text = output
-        For Each file As String In files
-            Run(form, "ajouterFichier", Media.Item(file))
-        Next
+        Add(form, files)
         Return form
     End Function
 
@@ -70,21 +68,21 @@ Public Class ConversionTests
         Assert.True(form.ListView1.Items(1).Checked)
     End Sub
 
+    Private Shared Sub ChooseSize(form As MainForm, size As String, button As String)
+        Answer(Sub(dialog)
+                   CType(dialog, PreferenceForm).comboSize.Text = size
+                   Click(dialog, button)
+               End Sub)
+        form.Button2.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub PreferencesChangeTheSelectedFormatOnlyOnOK()
         Dim form As MainForm = StartWith("short.avi")
-        Answer(Sub(dialog)
-                   CType(dialog, PreferenceForm).comboSize.Text = "128x96"
-                   Click(dialog, "Cancel")
-               End Sub)
-        form.Button2.PerformClick()
+        ChooseSize(form, "128x96", "Cancel")
         Assert.Contains("176x144", form.TextBox2.Text)
 
-        Answer(Sub(dialog)
-                   CType(dialog, PreferenceForm).comboSize.Text = "352x288"
-                   Click(dialog, "OK")
-               End Sub)
-        form.Button2.PerformClick()
+        ChooseSize(form, "352x288", "OK")
         Assert.Contains("352x288", form.TextBox2.Text)
 
         Convert(form)

@@ -26,7 +26,7 @@ Public Class FileListTests
     Public Sub FileThatCannotBeReadIsNotListed()
         AnswerMessage("OK")
         Dim form As MainForm = Start()
-        Run(form, "ajouterFichier", Media.Item("notes.txt"))
+        Add(form, "notes.txt")
 
         Assert.Equal("This file is not supported:" & vbCrLf & Media.Item("notes.txt"), shownMessage)
         Assert.Empty(form.ListView1.Items)
@@ -58,8 +58,7 @@ Public Class FileListTests
     <Fact>
     Public Sub SelectedFileShowsItsPicture()
         Dim form As MainForm = Start()
-        Run(form, "ajouterFichier", Media.Item("clip.avi"))
-        Run(form, "ajouterFichier", Media.Item("short.avi"))
+        Add(form, "clip.avi", "short.avi")
 
         form.ListView1.Items(0).Selected = True
         Assert.NotNull(form.picVideo.BackgroundImage)
@@ -72,7 +71,7 @@ Public Class FileListTests
     <Fact>
     Public Sub ClearAsksFirstThenEmptiesTheList()
         Dim form As MainForm = Start()
-        Run(form, "ajouterFichier", Media.Item("clip.avi"))
+        Add(form, "clip.avi")
         form.ListView1.Items(0).Selected = True
         Dim bar As ProgressBar = CType(Field(form, "ProgressBar"), ProgressBar())(0)
 

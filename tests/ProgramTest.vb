@@ -28,6 +28,13 @@ Public MustInherit Class ProgramTest
         Return form
     End Function
 
+    ''' <summary>Adds the media files to the list as Add files and the drop do.</summary>
+    Protected Shared Sub Add(form As MainForm, ParamArray files() As String)
+        For Each file As String In files
+            Run(form, "ajouterFichier", Media.Item(file))
+        Next
+    End Sub
+
     ''' <summary>Closes the main window as its close button does.</summary>
     Protected Sub Close(form As MainForm)
         form.Close()
@@ -69,7 +76,7 @@ Public MustInherit Class ProgramTest
     ''' <summary>Clicks the dialog's button of that text.</summary>
     Protected Shared Sub Click(dialog As Form, text As String)
         Dim buttons As IEnumerable(Of Button) = dialog.Controls.OfType(Of Button)()
-        If dialog.Controls.OfType(Of Button)().Count() = 0 Then
+        If Not buttons.Any() Then
             buttons = CType(Field(dialog, "buttons"), Button()).Where(Function(b) b IsNot Nothing)
         End If
         buttons.First(Function(b) b.Text = text).PerformClick()
