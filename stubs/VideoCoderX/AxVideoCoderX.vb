@@ -202,7 +202,7 @@ Public Class AxVideoCoderX
 
     ' One picture of the input at that time, or Nothing where it has none.
     Private Function grabPicture(seconds As Double) As Image
-        Dim tool As Process = startTool("ffmpeg", "-v error -ss " & seconds.ToString(Globalization.CultureInfo.InvariantCulture) & " -i " & quote(inputFileName) & " -frames:v 1 -f image2pipe -c:v bmp pipe:1")
+        Dim tool As Process = startTool("ffmpeg", "-v error -ss " & seconds.ToString("0.######", Globalization.CultureInfo.InvariantCulture) & " -i " & quote(inputFileName) & " -frames:v 1 -f image2pipe -c:v bmp pipe:1")
         Dim picture As New IO.MemoryStream()
         tool.StandardOutput.BaseStream.CopyTo(picture)
         tool.WaitForExit()
