@@ -551,6 +551,8 @@ stack:
 
     Private Function replaceExtension(path As String) As String
         Dim pathReturn As String = String.Empty
+        ' A file name without a dot gets one, so that the extension is added after it.
+        If InStr(getFileFromPath(path), ".") = 0 Then path = path & "."
 
         If checkFilePath.Checked Then    'Same folder using as
 
@@ -559,7 +561,6 @@ stack:
                 If Mid(path, counter, 1) = "." Then
                     ' The extension after the last dot is replaced in the source folder. For
                     ' example, "C:\v\clip.avi" with Automatic rendering becomes "C:\v\clip.3gp".
-                    ' If no dot is found, an empty path is returned.
                     pathReturn = Mid(path, 1, counter - 1) & "." & findValidExtension()
                     Dim id As Integer = 1
                     ' If file already exist
@@ -639,6 +640,8 @@ stack:
         VideoCoderX.convertFile()
         Exit Sub
 stack:
+        Me.unableForConversion(True)
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "3GP converter")
     End Sub
 
     Private Function convertFpsToInteger(timeString As String) As Long
@@ -735,7 +738,7 @@ stack:
     End Sub
 
 
-    Private Sub ListView1_ColumnWidthChanging(sender As Object, e As ColumnWidthChangingEventArgs) Handles ListView1.ColumnWidthChanging
+    Private Sub ListView1_ColumnWidthChanged(sender As Object, e As ColumnWidthChangedEventArgs) Handles ListView1.ColumnWidthChanged
         TableLayoutPanel1_Resize()
     End Sub
 

@@ -68,6 +68,20 @@ Public Class ConversionTests
         Assert.True(form.ListView1.Items(1).Checked)
     End Sub
 
+    <Fact>
+    Public Sub AFileGoneSinceItWasAddedIsReportedAndUnlocksTheWindow()
+        File.Copy(Media.Item("short.avi"), Media.Item("gone.avi"), True)
+        Dim form As MainForm = StartWith("gone.avi")
+        File.Delete(Media.Item("gone.avi"))
+        AnswerMessage("OK")
+
+        form.ToolStripButton2.PerformClick()
+
+        Assert.Contains(Media.Item("gone.avi"), shownMessage)
+        Assert.True(form.ListView1.Enabled)
+        Assert.True(form.ToolStripButton2.Enabled)
+    End Sub
+
     Private Shared Sub ChooseSize(form As MainForm, size As String, button As String)
         Answer(Sub(dialog)
                    CType(dialog, PreferenceForm).comboSize.Text = size
