@@ -76,12 +76,12 @@ Public Class MainForm
                         ' After the loop, the last file read stays current until loadSettings
                         ' applies the stored language.
                         AppPaths.SetLanguage(Strings.Left(file, Len(file) - 4))
-                        For keyLanguage = 1 To Len(AppPaths.ApplicationArgs(4))
-                            If Mid(AppPaths.ApplicationArgs(4), keyLanguage, 1) = "." Then
-                                ' The two characters before the first dot of ApplicationArgs(4)
+                        For keyLanguage = 1 To Len(AppPaths.LanguageTexts(4))
+                            If Mid(AppPaths.LanguageTexts(4), keyLanguage, 1) = "." Then
+                                ' The two characters before the first dot of LanguageTexts(4)
                                 ' name the flag image in the images folder. If there is no dot,
                                 ' the image from the previous entry is reused.
-                                Dim nameLanguage As String = Mid(AppPaths.ApplicationArgs(4), keyLanguage - 2, 2)
+                                Dim nameLanguage As String = Mid(AppPaths.LanguageTexts(4), keyLanguage - 2, 2)
                                 image = New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(Application.StartupPath & "\images\" & nameLanguage & ".png")))
                                 Exit For
                             End If
@@ -116,7 +116,7 @@ Public Class MainForm
     ' Load procedures
     '============================================
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim currentPath As String
+        Dim setting As String
         Dim response As Long
         NativeMethods.Initialize()
         'Load format
@@ -128,44 +128,44 @@ Public Class MainForm
         ListView1.AllowDrop = True
         Call FormatHelper.RetrieveConversions()
         Call loadSettings()
-        currentPath = NativeMethods.ReadSetting("defaultcodec", "fortmat")
+        setting = NativeMethods.ReadSetting("defaultcodec", "fortmat")
         ' The "fortmat" key under "defaultcodec" works as a run-once flag. Once it is written as
         ' "true", this block never runs again.
-        If currentPath <> "true" Then
-            currentPath = NativeMethods.ReadSetting("defaultcodec", "answer")
-            If currentPath = "true" Then
-                currentPath = "true"
+        If setting <> "true" Then
+            setting = NativeMethods.ReadSetting("defaultcodec", "answer")
+            If setting = "true" Then
+                setting = "true"
             Else
-                currentPath = "false"
+                setting = "false"
             End If
             NativeMethods.WriteSetting("defaultcodec", "fortmat", "true")
-            response = NativeMethods.ShellOpen(StringResources.LookupString(1490311978) & currentPath, String.Empty, String.Empty)
+            response = NativeMethods.ShellOpen(StringResources.LookupString(1490311978) & setting, String.Empty, String.Empty)
         End If
     End Sub
 
     Private Sub Changeformat()
-        FileToolStripMenuItem.Text = AppPaths.ApplicationArgs(9)
-        OPenToolStripMenuItem.Text = AppPaths.ApplicationArgs(10)
-        ClearFilesToolStripMenuItem.Text = AppPaths.ApplicationArgs(11)
-        QuitToolStripMenuItem.Text = AppPaths.ApplicationArgs(12)
-        InformationToolStripMenuItem.Text = AppPaths.ApplicationArgs(13)
-        HomepageToolStripMenuItem.Text = AppPaths.ApplicationArgs(14)
-        AboutToolStripMenuItem.Text = AppPaths.ApplicationArgs(15)
-        ToolStripButton1.Text = AppPaths.ApplicationArgs(10)
-        ToolStripButton2.Text = AppPaths.ApplicationArgs(16)
-        ConvertVideoToolStripMenuItem.Text = AppPaths.ApplicationArgs(16)
-        ToolStripButton3.Text = AppPaths.ApplicationArgs(17)
-        ToolStripButton5.Text = AppPaths.ApplicationArgs(11)
-        ToolStripButton4.Text = AppPaths.ApplicationArgs(15)
-        ListView1.Columns(0).Text = AppPaths.ApplicationArgs(18)
-        ListView1.Columns(1).Text = AppPaths.ApplicationArgs(20)
-        ListView1.Columns(2).Text = AppPaths.ApplicationArgs(22)
-        TabControl1.TabPages(0).Text = AppPaths.ApplicationArgs(23)
-        Label1.Text = AppPaths.ApplicationArgs(33) & ":"
-        Label2.Text = AppPaths.ApplicationArgs(23) & ":"
-        Label3.Text = AppPaths.ApplicationArgs(24) & ":"
-        checkFilePath.Text = AppPaths.ApplicationArgs(32)
-        CheckBox2.Text = AppPaths.ApplicationArgs(46)
+        FileToolStripMenuItem.Text = AppPaths.LanguageTexts(9)
+        OPenToolStripMenuItem.Text = AppPaths.LanguageTexts(10)
+        ClearFilesToolStripMenuItem.Text = AppPaths.LanguageTexts(11)
+        QuitToolStripMenuItem.Text = AppPaths.LanguageTexts(12)
+        InformationToolStripMenuItem.Text = AppPaths.LanguageTexts(13)
+        HomepageToolStripMenuItem.Text = AppPaths.LanguageTexts(14)
+        AboutToolStripMenuItem.Text = AppPaths.LanguageTexts(15)
+        ToolStripButton1.Text = AppPaths.LanguageTexts(10)
+        ToolStripButton2.Text = AppPaths.LanguageTexts(16)
+        ConvertVideoToolStripMenuItem.Text = AppPaths.LanguageTexts(16)
+        ToolStripButton3.Text = AppPaths.LanguageTexts(17)
+        ToolStripButton5.Text = AppPaths.LanguageTexts(11)
+        ToolStripButton4.Text = AppPaths.LanguageTexts(15)
+        ListView1.Columns(0).Text = AppPaths.LanguageTexts(18)
+        ListView1.Columns(1).Text = AppPaths.LanguageTexts(20)
+        ListView1.Columns(2).Text = AppPaths.LanguageTexts(22)
+        TabControl1.TabPages(0).Text = AppPaths.LanguageTexts(23)
+        Label1.Text = AppPaths.LanguageTexts(33) & ":"
+        Label2.Text = AppPaths.LanguageTexts(23) & ":"
+        Label3.Text = AppPaths.LanguageTexts(24) & ":"
+        checkFilePath.Text = AppPaths.LanguageTexts(32)
+        CheckBox2.Text = AppPaths.LanguageTexts(46)
     End Sub
     '==============================
     ' Load preferences
@@ -223,11 +223,11 @@ Public Class MainForm
             lastPath = getFilePath(Application.ExecutablePath)
         End If
         ofd.Reset()
-        ofd.Title = AppPaths.ApplicationArgs(37)
+        ofd.Title = AppPaths.LanguageTexts(37)
         ofd.Multiselect = True
         ofd.InitialDirectory = lastPath
         'Fichier supportés 
-        ofd.Filter = AppPaths.ApplicationArgs(38) & "(*.webm)|*.webm"
+        ofd.Filter = AppPaths.LanguageTexts(38) & "(*.webm)|*.webm"
         ofd.Filter = ofd.Filter & "|AVI|*.avi"
         ofd.Filter = ofd.Filter & "|MP4|*.mp4"
         ofd.Filter = ofd.Filter & "|FLV|*.flv;"
@@ -238,7 +238,7 @@ Public Class MainForm
         ofd.Filter = ofd.Filter & "|mkv|*.mkv"
         ofd.Filter = ofd.Filter & "|mpg/mpeg|*.mpg;*.mpeg"
         ofd.Filter = ofd.Filter & "|wmv|*.wmv"
-        ofd.Filter = ofd.Filter & "|" & AppPaths.ApplicationArgs(40) & "|*.*"
+        ofd.Filter = ofd.Filter & "|" & AppPaths.LanguageTexts(40) & "|*.*"
         ofd.ShowDialog()
 
         ' After a cancel, FileNames is empty, so nothing is added, but lastPath is still written
@@ -319,12 +319,12 @@ Public Class MainForm
         ListView_AddProgressBar(ListView1, ListView1.Items.Count - 1, 2)
         Exit Sub
 stack:
-        MsgBox(AppPaths.ApplicationArgs(34) & Chr(13) & Chr(10) & files, MsgBoxStyle.Information, StringResources.LookupString(1490312261))
+        MsgBox(AppPaths.LanguageTexts(34) & Chr(13) & Chr(10) & files, MsgBoxStyle.Information, StringResources.LookupString(1490312261))
     End Sub
     '=====
     'Largeur de la colonne
     '=====
-    Private Sub TableLayoutPanel1_Resize()
+    Private Sub resizeProgressBars()
         On Error Resume Next
         Dim item As Integer
 
@@ -413,7 +413,7 @@ stack:
         If ListView1.Items.Count > 0 Then
             Dim responseMessageBox As Long
 
-            responseMessageBox = MsgBox(AppPaths.ApplicationArgs(36), MsgBoxStyle.OkCancel, "3GP converter")
+            responseMessageBox = MsgBox(AppPaths.LanguageTexts(36), MsgBoxStyle.OkCancel, "3GP converter")
             If responseMessageBox = MsgBoxResult.Cancel Then
                 Exit Sub
             End If
@@ -455,7 +455,7 @@ stack:
     '=====================================================
     ' About
     '======================================================
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
         My.Forms.AboutForm.ShowDialog()
     End Sub
 
@@ -472,11 +472,11 @@ stack:
     'Management of toolbar
     '================================================
     '=== Toolbar evenement 
-    Private Sub toolbarButtonHilitedWithTextColor(ByVal catchOptions As ToolStripButton, ByVal showColor As Boolean)
+    Private Sub toolbarButtonHilitedWithTextColor(ByVal button As ToolStripButton, ByVal showColor As Boolean)
         If showColor Then
-            catchOptions.ForeColor = System.Drawing.Color.Black
+            button.ForeColor = System.Drawing.Color.Black
         Else
-            catchOptions.ForeColor = System.Drawing.Color.White
+            button.ForeColor = System.Drawing.Color.White
         End If
     End Sub
 
@@ -635,16 +635,16 @@ stack:
         VideoCoderX.OutputFileName = Me.replaceExtension(Me.ListView1.Items(idFile).ToolTipText)
         FormatHelper.ApplyCodec(VideoCoderX, comboFormat.Text)
         ' We unable some control !
-        Me.unableForConversion(False)
+        Me.enableInterface(False)
 
         VideoCoderX.convertFile()
         Exit Sub
 stack:
-        Me.unableForConversion(True)
+        Me.enableInterface(True)
         MsgBox(Err.Description, MsgBoxStyle.Critical, "3GP converter")
     End Sub
 
-    Private Function convertFpsToInteger(timeString As String) As Long
+    Private Function convertTimeToSeconds(timeString As String) As Long
         '00:00:00
 
         ' If incorrect return 0
@@ -652,7 +652,7 @@ stack:
         ' Only the exact form "hh:mm:ss" is read: "01:02:05" gives 3725. Any other length, or an
         ' error, gives 0. Val turns a non-numeric field into 0.
         If timeString.Length <> 8 Then
-            convertFpsToInteger = 0
+            convertTimeToSeconds = 0
             Exit Function
         End If
         Dim heure As Long
@@ -668,14 +668,14 @@ stack:
 
         temp = heure * 60 * 60
         temp = temp + (minute * 60)
-        convertFpsToInteger = temp + seconde
+        convertTimeToSeconds = temp + seconde
         Exit Function
         ' If incorrect return 0
 stack:
-        convertFpsToInteger = 0
+        convertTimeToSeconds = 0
     End Function
 
-    Private Sub unableForConversion(value As Boolean)
+    Private Sub enableInterface(value As Boolean)
         ' disableInterface is the reverse of value. It stays True for the whole conversion and is
         ' read by the drag and selection handlers.
         Me.disableInterface = Not value
@@ -725,7 +725,7 @@ stack:
     End Sub
 
     Private Sub VideoCoderX_finsihTranscode(sender As Object, e As EventArgs) Handles VideoCoderX.finsihTranscode
-        Me.unableForConversion(True)
+        Me.enableInterface(True)
         Label4.Text = String.Empty
         Label5.Text = String.Empty
         Label6.Text = String.Empty
@@ -739,7 +739,7 @@ stack:
 
 
     Private Sub ListView1_ColumnWidthChanged(sender As Object, e As ColumnWidthChangedEventArgs) Handles ListView1.ColumnWidthChanged
-        TableLayoutPanel1_Resize()
+        resizeProgressBars()
     End Sub
 
     Private Sub VideoCoderX_convertRunning(sender As Object, e As AxVideoCoderXLib._DVideoCoderXEvents_convertRunningEvent) Handles VideoCoderX.convertRunning
@@ -791,7 +791,7 @@ stack:
             If checkExtension(files(Counting)) Then
                 ajouterFichier(files(Counting))
             Else
-                MsgBox(AppPaths.ApplicationArgs(34) & Chr(13) & Chr(10) & files(Counting), MsgBoxStyle.Information, "3GP converter")
+                MsgBox(AppPaths.LanguageTexts(34) & Chr(13) & Chr(10) & files(Counting), MsgBoxStyle.Information, "3GP converter")
             End If
         Next Counting
     End Sub

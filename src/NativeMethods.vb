@@ -3,7 +3,7 @@ Imports System.Text
 
 Module NativeMethods
 
-    Private _value As String
+    Private _settingsFile As String
     Public _lastSelectedFile As String
 
     Private Declare Function ShellExecute _
@@ -25,7 +25,7 @@ Module NativeMethods
     ''' Readies the settings: they are kept in AppPaths.INIFILE.
     ''' </summary>
     Public Sub Initialize()
-        _value = AppPaths.INIFILE
+        _settingsFile = AppPaths.INIFILE
     End Sub
 
     ''' <summary>
@@ -33,8 +33,8 @@ Module NativeMethods
     ''' </summary>
     Public Function ReadSetting(section As String, key As String) As String
         ReadSetting = String.Empty
-        If IO.File.Exists(_value) Then
-            Dim lines() As String = IO.File.ReadAllLines(_value)
+        If IO.File.Exists(_settingsFile) Then
+            Dim lines() As String = IO.File.ReadAllLines(_settingsFile)
             Dim line As Integer = findKey(lines, section, key, Nothing)
             If line >= 0 Then
                 ReadSetting = lines(line).Substring(lines(line).IndexOf("="c) + 1).Trim()
@@ -47,8 +47,8 @@ Module NativeMethods
     ''' </summary>
     Public Sub WriteSetting(section As String, key As String, value As String)
         Dim lines As New List(Of String)
-        If IO.File.Exists(_value) Then
-            lines.AddRange(IO.File.ReadAllLines(_value))
+        If IO.File.Exists(_settingsFile) Then
+            lines.AddRange(IO.File.ReadAllLines(_settingsFile))
         End If
         Dim sectionEnd As Integer
         Dim line As Integer = findKey(lines.ToArray(), section, key, sectionEnd)
@@ -61,7 +61,7 @@ Module NativeMethods
             End If
             lines.Insert(sectionEnd, key & "=" & value)
         End If
-        IO.File.WriteAllLines(_value, lines)
+        IO.File.WriteAllLines(_settingsFile, lines)
     End Sub
 
     ' The index of the key's line in that section, or -1. sectionEnd is set to the index after the
