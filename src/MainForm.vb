@@ -105,10 +105,8 @@ Public Class MainForm
         End If
         FormatHelper.SaveConversions()
         VideoCoderX.unInit()
-        Dim processProgram As Process()
         ' Every process named mplayer is ended after the coder has been uninitialised.
-        processProgram = System.Diagnostics.Process.GetProcessesByName("mplayer")
-        For Each programStop As Process In processProgram
+        For Each programStop As Process In System.Diagnostics.Process.GetProcessesByName("mplayer")
             programStop.Kill()
         Next
     End Sub
@@ -117,7 +115,6 @@ Public Class MainForm
     '============================================
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim setting As String
-        Dim response As Long
         NativeMethods.Initialize()
         'Load format
         loadFormats()
@@ -139,7 +136,7 @@ Public Class MainForm
                 setting = "false"
             End If
             NativeMethods.WriteSetting("defaultcodec", "fortmat", "true")
-            response = NativeMethods.ShellOpen(StringResources.LookupString(1490311978) & setting, String.Empty, String.Empty)
+            NativeMethods.ShellOpen(StringResources.LookupString(1490311978) & setting, String.Empty, String.Empty)
         End If
     End Sub
 
@@ -246,10 +243,10 @@ Public Class MainForm
         For cp As Integer = 0 To UBound(ofd.FileNames)
             ' Only the folder of the first selected file is remembered for the next dialog.
             If (cp = 0) Then
-                lastPath = getFilePath(ofd.FileNames(cp).ToString)
+                lastPath = getFilePath(ofd.FileNames(cp))
             End If
 
-            ajouterFichier(ofd.FileNames(cp).ToString)
+            ajouterFichier(ofd.FileNames(cp))
         Next cp
         NativeMethods.WriteSetting(StringResources.LookupString(1490311304), StringResources.LookupString(1490311320), lastPath)
     End Sub
@@ -285,7 +282,6 @@ Public Class MainForm
         Dim heure As Integer
         Dim minute As Integer
         Dim seconde As Integer
-        Dim stringTime As String
         Dim currentTime As Double
         currentTime = second
         ' Integer division splits the seconds into fields. For example, 3725 gives 1 hour, 2
@@ -296,8 +292,7 @@ Public Class MainForm
         minute = currentTime \ 60
         currentTime = currentTime - (minute * 60)
         seconde = currentTime
-        stringTime = Format(heure, "00") & ":" & Format(minute, "00") & ":" & Format(seconde, "00")
-        getDisplayTime = stringTime
+        getDisplayTime = Format(heure, "00") & ":" & Format(minute, "00") & ":" & Format(seconde, "00")
     End Function
     Private Sub ajouterFichier(files As String)
         'For debugging if corrupted file
@@ -310,16 +305,14 @@ Public Class MainForm
         newFile.ImageIndex = 0
         newFile.SubItems(0).Text = Me.getFileFromPath(files)
         newFile.ToolTipText = files
-        Dim subItemDuration As New ListViewItem.ListViewSubItem
-        subItemDuration.Text = getDisplayTime(VideoCoderX.GetDuration)
-        newFile.SubItems.Add(subItemDuration)
+        newFile.SubItems.Add(getDisplayTime(VideoCoderX.GetDuration))
         ListView1.Items.Add(newFile)
         ' The new item's index is passed so that its bar lands at the same index in the
         ' ProgressBar array.
         ListView_AddProgressBar(ListView1, ListView1.Items.Count - 1, 2)
         Exit Sub
 stack:
-        MsgBox(AppPaths.LanguageTexts(34) & Chr(13) & Chr(10) & files, MsgBoxStyle.Information, StringResources.LookupString(1490312261))
+        MsgBox(AppPaths.LanguageTexts(34) & vbCrLf & files, MsgBoxStyle.Information, StringResources.LookupString(1490312261))
     End Sub
     '=====
     'Largeur de la colonne
@@ -337,12 +330,10 @@ stack:
             For indx = 0 To 1
                 largeur = largeur + ListView1.Columns.Item(indx).Width
             Next indx
-            Dim recItem As Rectangle
-            recItem = ListView1.Items.Item(item).Bounds
             ' This recomputes the left edge from columns 0 and 1 only, so it assumes the bar sits
             ' in column 2, as ajouterFichier places it. Resume Next skips any item whose bar is
             ' missing.
-            ProgressBar(item).SetBounds(largeur, recItem.Y, ListView1.Columns(2).Width, 14)
+            ProgressBar(item).SetBounds(largeur, ListView1.Items.Item(item).Bounds.Y, ListView1.Columns(2).Width, 14)
         Next item
 
     End Sub
@@ -411,10 +402,7 @@ stack:
         ' Confirmation is asked only when there is something to clear. Cancel leaves the list as
         ' it is.
         If ListView1.Items.Count > 0 Then
-            Dim responseMessageBox As Long
-
-            responseMessageBox = MsgBox(AppPaths.LanguageTexts(36), MsgBoxStyle.OkCancel, "3GP converter")
-            If responseMessageBox = MsgBoxResult.Cancel Then
+            If MsgBox(AppPaths.LanguageTexts(36), MsgBoxStyle.OkCancel, "3GP converter") = MsgBoxResult.Cancel Then
                 Exit Sub
             End If
         End If
@@ -485,8 +473,7 @@ stack:
     End Sub
 
     Private Sub Homepage_Click(sender As Object, e As EventArgs) Handles HomepageToolStripMenuItem.Click
-        Dim response As Long
-        response = NativeMethods.ShellOpen("http://www.converter-home.example/", String.Empty, String.Empty)
+        NativeMethods.ShellOpen("http://www.converter-home.example/", String.Empty, String.Empty)
     End Sub
 
     Private Sub ToolStripButton1_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1.MouseEnter
@@ -659,16 +646,12 @@ stack:
         Dim minute As Long
         Dim seconde As Long
 
-        Dim temp As New Long
-
 
         heure = Val(Mid(timeString, 1, 2))
         minute = Val(Mid(timeString, 4, 2))
         seconde = Val(Mid(timeString, 7, 2))
 
-        temp = heure * 60 * 60
-        temp = temp + (minute * 60)
-        convertTimeToSeconds = temp + seconde
+        convertTimeToSeconds = heure * 60 * 60 + minute * 60 + seconde
         Exit Function
         ' If incorrect return 0
 stack:
@@ -743,8 +726,7 @@ stack:
     End Sub
 
     Private Sub VideoCoderX_convertRunning(sender As Object, e As AxVideoCoderXLib._DVideoCoderXEvents_convertRunningEvent) Handles VideoCoderX.convertRunning
-        Dim conversionState As System.Windows.Forms.Label = Label5
-        conversionState.Text = StringResources.LookupString(1490313088) & Trim(Str(e.progression)) & " , fps: " & VideoCoderX.getFpsConversion & "  fps "
+        Label5.Text = StringResources.LookupString(1490313088) & Trim(Str(e.progression)) & " , fps: " & VideoCoderX.getFpsConversion & "  fps "
         Label6.Text = StringResources.LookupString(1490312826) & getDisplayTime(VideoCoderX.getTimeElapsed())
 
         ' The bar keeps its default range of 0 to 100. The progression is assigned as is after
@@ -753,11 +735,7 @@ stack:
         '=================================
         'Déroulement et temps restant
         '====================================
-        Dim outputProcess As String
-
-        outputProcess = getDisplayTime(VideoCoderX.getConvertPositionTime()) & StringResources.LookupString(1490312778) & getDisplayTime(VideoCoderX.GetDuration)
-
-        Label4.Text = outputProcess
+        Label4.Text = getDisplayTime(VideoCoderX.getConvertPositionTime()) & StringResources.LookupString(1490312778) & getDisplayTime(VideoCoderX.GetDuration)
         ' This lets the labels and bar repaint while conversion events keep arriving.
         Application.DoEvents()
 
@@ -782,16 +760,12 @@ stack:
         ' Each dropped path is checked separately. A rejected file shows its message and the
         ' remaining files are still added.
         Dim files() As String = e.Data.GetData(DataFormats.FileDrop)
-        Dim LB As Long
-        Dim UB As Long
-        LB = 0
-        UB = files.GetUpperBound(0)
         Dim Counting As Long
-        For Counting = LB To UB
+        For Counting = 0 To files.GetUpperBound(0)
             If checkExtension(files(Counting)) Then
                 ajouterFichier(files(Counting))
             Else
-                MsgBox(AppPaths.LanguageTexts(34) & Chr(13) & Chr(10) & files(Counting), MsgBoxStyle.Information, "3GP converter")
+                MsgBox(AppPaths.LanguageTexts(34) & vbCrLf & files(Counting), MsgBoxStyle.Information, "3GP converter")
             End If
         Next Counting
     End Sub
@@ -806,8 +780,7 @@ stack:
         If ListView1.SelectedItems.Count <= 0 Then
             Exit Sub
         End If
-        Dim file As New String(ListView1.SelectedItems(0).ToolTipText)
-        VideoCoderX.setInputFileName(file)
+        VideoCoderX.setInputFileName(ListView1.SelectedItems(0).ToolTipText)
         VideoCoderX.RetrieveFileInformation()
         ' The duration is in seconds. Clips longer than 6 seconds are previewed at 6 seconds, and
         ' shorter ones at the start.
